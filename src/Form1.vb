@@ -244,8 +244,8 @@ Public Class Form1
         waitAnimation.Visible = True
         Panel1.Enabled = False  'lock the Panel1 untill the data is updated
         ' Timer counts seconds since midnight.
-        Dim stime As Double = Timer + 1
-        Do Until Timer >= stime
+        Dim stime As Double = DateAndTime.Timer + 1
+        Do Until DateAndTime.Timer >= stime
             Application.DoEvents()  'Applicaiton yield to all the UI 
         Loop
         Panel1.Enabled = True  'unlock the Panel1 before the data is updated
