@@ -194,9 +194,9 @@ Public Class Form1
         Catch ex As Exception
             ' Closing receivingUdpClient on form close makes the blocked Receive throw one of
             ' these exceptions. Only these end the chain of receive threads; any other error falls
-            ' through and starts a new listener. The check matches English message text, so a
-            ' localized framework message would not match.
-            If ex.Message = "A blocking operation was interrupted by a call to WSACancelBlockingCall" Or ex.Message = "Cannot access a disposed object. Object name: 'System.Net.Sockets.UdpClient'." Then
+            ' through and starts a new listener. The check is on the kind of error, not on its
+            ' message, which differs between frameworks and languages.
+            If TypeOf ex Is ObjectDisposedException OrElse (TypeOf ex Is SocketException AndAlso CType(ex, SocketException).SocketErrorCode = SocketError.Interrupted) Then
                 Return
             End If
         End Try
