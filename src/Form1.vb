@@ -257,6 +257,10 @@ Public Class Form1
     End Sub
 
     Function getGateway() As String
+        ' A station address given on the command line takes the place of the gateway lookup.
+        If Command() <> "" Then
+            Return Command()
+        End If
 
         ' Retrieve and enumerate the interfaces.
         Dim adapters As NetworkInterface() = NetworkInterface.GetAllNetworkInterfaces()

@@ -2,8 +2,6 @@
 Public Class DisplayTests
     Inherits FormTest
 
-    Private Const State As String = "1.234|5.678|STOP|True|True|3|127.0.0.2"
-
     <Fact>
     Public Sub StartFillsTheAddressAndListensOn8080()
         Assert.NotEqual("", form.ipAddressTimekeeper.Text)
