@@ -16,9 +16,8 @@ Public Class Form2
 
             Dim strFileText As String = objReader.ReadToEnd
 
-            ' vbCrLf is converted to its first character, so this splits on CR only and every
-            ' later line keeps a leading LF, which Trim removes when saving.
-            allRows = strFileText.Split(vbCrLf)
+            ' Splits on the whole CRLF; the last line break and blank lines add no row.
+            allRows = strFileText.Split(New String() {vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
 
             For i = 0 To allRows.Count - 1
                 lineRow = allRows(i).Split(vbTab)

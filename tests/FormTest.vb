@@ -58,24 +58,31 @@ Public MustInherit Class FormTest
     End Function
 
     ''' <summary>
+    ''' Runs the action on the first open form that the test looks for, once it shows.
+    ''' </summary>
+    Protected Shared Sub WhenShown(ByVal find As Func(Of Form, Boolean), ByVal action As Action(Of Form))
+        Dim timer As New Timer() With {.Interval = 100}
+        AddHandler timer.Tick,
+            Sub()
+                Dim shown As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(find)
+                If shown IsNot Nothing Then
+                    timer.Dispose()
+                    action(shown)
+                End If
+            End Sub
+        timer.Start()
+    End Sub
+
+    ''' <summary>
     ''' Answers the next dialog that shows a button with the given text: types the answer into its
     ''' text box, if one is given, then presses that button.
     ''' </summary>
     Protected Shared Sub Answer(ByVal button As String, Optional ByVal typed As String = Nothing)
-        Dim timer As New Timer() With {.Interval = 100}
-        AddHandler timer.Tick,
-            Sub()
-                For Each dialog As Form In Application.OpenForms
-                    Dim pressed = dialog.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text = button)
-                    If pressed IsNot Nothing Then
-                        timer.Dispose()
-                        If typed IsNot Nothing Then dialog.Controls.OfType(Of TextBox)().First().Text = typed
-                        pressed.PerformClick()
-                        Return
-                    End If
-                Next
-            End Sub
-        timer.Start()
+        WhenShown(Function(dialog) dialog.Controls.OfType(Of Button)().Any(Function(b) b.Text = button),
+                  Sub(dialog)
+                      If typed IsNot Nothing Then dialog.Controls.OfType(Of TextBox)().First().Text = typed
+                      dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = button).PerformClick()
+                  End Sub)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
