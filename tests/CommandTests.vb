@@ -2,8 +2,10 @@
 Public Class CommandTests
     Inherits FormTest
 
+    Private Const Idle As String = "0.000|0.000|START|False|False|1|127.0.0.2"
+
     Public Sub New()
-        ShowState("0.000|0.000|START|False|False|1|127.0.0.2")
+        ShowState(Idle)
     End Sub
 
     <Fact>
@@ -21,7 +23,7 @@ Public Class CommandTests
         Assert.Equal("WIN|rearm", Received())
         form.manualStartCheckbox.Checked = True
         Assert.Equal("WIN|manualStart", Received())
-        ShowState("0.000|0.000|START|False|False|1|127.0.0.2")
+        ShowState(Idle)
         Assert.False(form.manualStartCheckbox.Checked)
         Assert.Equal("", Received())
     End Sub
