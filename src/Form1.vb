@@ -243,9 +243,9 @@ Public Class Form1
     Sub wait1second()
         waitAnimation.Visible = True
         Panel1.Enabled = False  'lock the Panel1 untill the data is updated
-        ' Timer counts seconds since midnight.
-        Dim stime As Double = DateAndTime.Timer + 1
-        Do Until DateAndTime.Timer >= stime
+        ' Measures the elapsed time, so the wait also ends when midnight falls within it.
+        Dim stime As System.Diagnostics.Stopwatch = System.Diagnostics.Stopwatch.StartNew()
+        Do Until stime.ElapsedMilliseconds >= 1000
             Application.DoEvents()  'Applicaiton yield to all the UI 
         Loop
         Panel1.Enabled = True  'unlock the Panel1 before the data is updated
