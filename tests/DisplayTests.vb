@@ -48,4 +48,12 @@ Public Class DisplayTests
         Threading.Thread.Sleep(500)
         Assert.False(form.ThreadReceive.IsAlive)
     End Sub
+
+    <Fact>
+    Public Sub ClosedSocketAloneEndsTheReceiveChain()
+        form.receivingUdpClient.Close()
+        Assert.True(PumpUntil(Function() Not form.ThreadReceive.IsAlive))
+        Threading.Thread.Sleep(500)
+        Assert.False(form.ThreadReceive.IsAlive)
+    End Sub
 End Class
