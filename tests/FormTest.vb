@@ -85,8 +85,17 @@ Public MustInherit Class FormTest
                   End Sub)
     End Sub
 
+    ''' <summary>
+    ''' Lets the receive thread end on the closed socket well before the form closes: Mono 6.8 can
+    ''' crash when FormClosing aborts a thread that is just ending.
+    ''' </summary>
     Public Sub Dispose() Implements IDisposable.Dispose
-        If Not form.IsDisposed Then form.Close()
+        If Not form.IsDisposed Then
+            form.receivingUdpClient.Close()
+            PumpUntil(Function() Not form.ThreadReceive.IsAlive)
+            Threading.Thread.Sleep(300)
+            form.Close()
+        End If
         PumpUntil(Function() Not form.ThreadReceive.IsAlive)
         station.Close()
     End Sub
