@@ -1,4 +1,4 @@
-' Jobs 4 to 8: the commands that the window sends to the station.
+' The commands that the window sends to the station.
 Public Class CommandTests
     Inherits FormTest
 

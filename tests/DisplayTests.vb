@@ -1,4 +1,4 @@
-' Jobs 1, 2, 3 and 12: start, live display, photocell status and close.
+' Start, live display, photocell status and close.
 Public Class DisplayTests
     Inherits FormTest
 

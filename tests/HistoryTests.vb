@@ -1,4 +1,4 @@
-' Jobs 9 to 11: saving a run, the History dialog and overwriting the history.
+' Saving a run, the History dialog and overwriting the history.
 Public Class HistoryTests
     Inherits FormTest
 
