@@ -168,10 +168,7 @@ Public Class Form1
         Try
             ' Keep all the data received in the form of byte array.
             Dim rxByteArray As Byte() = receivingUdpClient.Receive(RemoteIpEndPoint)
-            ' Gets the IP of the Sender. 
-            Dim remoteIPstr As String = RemoteIpEndPoint.Address.ToString()
             ' Convert the data received into a string.
-            Dim bitArrayIn As New BitArray(rxByteArray)
             Dim returnDataString As String = System.Text.Encoding.ASCII.GetString(rxByteArray)
             Dim returnDataStringArr As String()
 
