@@ -123,8 +123,8 @@ Public Class Form1
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         'Get the grayway from the PDA
-        rxSocketNO = "8080"        'Test socket
-        txSocketNO = "8081"
+        rxSocketNO = 8080        'Test socket
+        txSocketNO = 8081
 
         ipAddressTimekeeper.Text = getGateway()
 
@@ -151,7 +151,7 @@ Public Class Form1
 
             GLOIP = System.Net.IPAddress.Parse(gatewayString)
 
-            GLOINTPORT = "8081"
+            GLOINTPORT = 8081
 
             ' Connects on every send, so an edited station address takes effect on the next
             ' command. Any failure, such as an unparsable address, drops the command silently.
