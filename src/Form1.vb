@@ -209,7 +209,7 @@ Public Class Form1
         wait1second()
     End Sub
 
-    Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ipAddressTimekeeper.TextChanged
+    Private Sub ipAddressTimekeeper_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ipAddressTimekeeper.TextChanged
 
     End Sub
 
