@@ -8,9 +8,7 @@ Public Class Form2
         Dim dest As String = "history.txt"
 
         If File.Exists(dest) Then
-            Dim FILE_NAME As String = dest
-
-            Dim objReader As New System.IO.StreamReader(FILE_NAME)
+            Dim objReader As New System.IO.StreamReader(dest)
             Dim allRows() As String
             Dim lineRow() As String
 
