@@ -345,7 +345,6 @@ Public Class Form1
 
         fileString = "history.txt"
         Dim writer As StreamWriter = New StreamWriter(fileString, True)  'access file and adding text
-        currentLine = leftName.Text & vbTab & leftTime.Text & vbTab & rightName.Text & vbTab & rightTime.Text 'create data line
         writer.Write(currentLine & vbCrLf) 'write line in the file, CRLF as Form2 reads and writes it
         writer.Close() 'close the file
         lastSavedLine = currentLine 'saving last saved line
